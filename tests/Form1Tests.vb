@@ -50,7 +50,8 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub AggiungiAppendsTheChosenFile()
-        Dim chosen = Path.GetTempFileName()
+        Dim chosen = cfg & ".exe"
+        File.WriteAllText(chosen, "")
         Dim form = ShowForm("first")
         Aggiungi(form, chosen)
         Assert.Equal({"first", chosen}, Items(form))
