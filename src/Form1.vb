@@ -109,6 +109,7 @@ Public Class Form1
                 Dim registro As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
                 ' False means no error when the value is already absent.
                 registro.DeleteValue(APP_NAME, False)
+                registro.Close()
             End If
         Catch ex As Exception
             MsgBox("Per permettere ad AppDelayer di essere eseguita all'avvio di Windows, riavviare questa applicazione come Amministratore")
