@@ -3,7 +3,7 @@ Imports System.IO
 Imports Microsoft.Win32
 Public Class Form1
 
-#Region "Dichiarazione variabili and costanti"
+#Region "Dichiarazione variabili e costanti"
 
     ''' <summary>
     ''' Names both the .cfg file and the Run registry value.
